@@ -245,10 +245,10 @@ Public Class frmConfig
 
     Private Sub resetsavedBtn_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles resetsavedBtn.Click
         Dim regKey As RegistryKey
-        ' OpenSubKey returns Nothing if this key is absent. DeleteSubKey with True throws if
-        ' App.DentalTXT is missing or has subkeys.
+        ' OpenSubKey returns Nothing if this key is absent. DeleteSubKeyTree removes App.DentalTXT
+        ' with every section under it, and with True throws if App.DentalTXT is missing.
         regKey = Registry.CurrentUser.OpenSubKey("Software\VB and VBA Program Settings", True)
-        regKey.DeleteSubKey("App.DentalTXT", True)
+        regKey.DeleteSubKeyTree("App.DentalTXT", True)
         regKey.Close()
     End Sub
 End Class
