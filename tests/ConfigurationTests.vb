@@ -9,7 +9,7 @@ Public Class ConfigurationTests
     Public Sub SaveStoresEveryFieldAndTheNextStartShowsThem()
         SaveStartSettings()
         Dim lockedAtFirst, unlocked As Boolean
-        Dim offered, shown As String()
+        Dim offered As String() = Nothing, shown As String() = Nothing
         Using answers As New Answers(
             Sub(window)
                 Dim config = Dialog(window)

@@ -11,12 +11,13 @@ Module Helpers
     End Sub
 
     ''' <summary>
-    ''' Saves what the start asks for, then loads the settings.
+    ''' Saves what the start asks for, and the stand-in's appointment query, then loads them.
     ''' </summary>
     Sub SaveStartSettings(Optional ByVal location As String = TestDb)
         ClearSettings()
         SaveSetting("App.DentalTXT", "Settings", "PinNo", "1234")
         SaveSetting("App.DentalTXT", "Database", "Main", location)
+        SaveSetting("App.DentalTXT", "SQL Queries", "query2", File.ReadAllText(Path.Combine(Root, "stubs/db/query2.sql")))
         load_config()
     End Sub
 

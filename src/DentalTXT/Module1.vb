@@ -255,19 +255,19 @@ Module Module1
     Sub store_result(ByVal rc As Integer, ByVal ary As Array, ByVal field_names As Array, ByVal TXTConnTo As String, ByVal TXTConnMessage As String) ' stores results in database
         Dim customds As New DataSet
 
-        'converts date from dd/mm/yyyy 00:00:00 to Month yyyy 00:00:00
+        'converts date from dd/mm/yyyy or dd-mm-yyyy 00:00:00 to dd Month yyyy 00:00:00
         Dim tempDate As String
         ' adate(0) picks the appointment-date element of the row, and pno(0) below picks the
         ' patient id.
         tempDate = CType(ary(adate(0)), String)
         Dim reponse As String
-        ' Takes the four characters after a two-digit day, e.g. "05/03/2024" gives "/03/" and the
-        ' month " Mar ". A single-digit day or another separator matches no case and leaves " ERR
-        ' ".
+        ' Takes the four characters after a two-digit day, e.g. "05/03/2024" gives "/03/" and
+        ' "05-03-2024" (style 105, as the given query writes it) gives "-03-", both the month
+        ' " Mar ". A single-digit day or another separator matches no case and leaves " ERR ".
         reponse = tempDate.Substring(2, 4)
         Dim month As String
         month = " ERR "
-        Select Case reponse
+        Select Case reponse.Replace("-", "/")
             Case "/01/"
                 month = " Jan "
             Case "/02/"
@@ -355,6 +355,17 @@ Module Module1
 
         End Try
     End Sub
+
+    ''' <summary>
+    ''' Sends one text through the SMS gateway and returns its answer; a call that fails counts as -1.
+    ''' </summary>
+    Function send_message(ByVal TXTConnTo As String, ByVal note As String, ByVal TXTConnMessage As String) As Integer
+        Try
+            Return New com.selranix.sms.SOAPSend().sendMessage(gblTXTConnaccountId, gblTXTConnaccountId, gblTXTConnPinNo, TXTConnTo, gblTXTConnFrom, note, TXTConnMessage)
+        Catch ex As Exception
+            Return -1
+        End Try
+    End Function
 
     ''' <summary>
     ''' Doubles single quotes so a value can sit inside '...' literals, e.g. O'Neil becomes O''Neil.

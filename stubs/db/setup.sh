@@ -8,4 +8,5 @@ mariadb-admin ping >/dev/null 2>&1 || /etc/init.d/mariadb start >/dev/null
 if ! mariadb -e "USE $db" 2>/dev/null; then
   mariadb -e "CREATE DATABASE $db; CREATE USER IF NOT EXISTS dentaltxt@localhost IDENTIFIED BY 'dentaltxt'; GRANT ALL ON $db.* TO dentaltxt@localhost;"
   mariadb "$db" < "$here/schema.sql"
+  mariadb "$db" < "$here/../../src/DentalTXT/txtcon_log.sql"
 fi
