@@ -4,7 +4,7 @@ Imports Microsoft.Win32
 
 Module Helpers
     Public Const TestDb As String = "Driver=MariaDB Unicode;Server=127.0.0.1;Database=dentaltxt_test;Uid=dentaltxt;Pwd=dentaltxt;"
-    Public ReadOnly Root As String = Path.GetFullPath(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "../../../.."))
+    Public ReadOnly Root As String = Path.GetFullPath(Path.Combine(Path.GetDirectoryName(GetType(Helpers).Assembly.Location), "../../../.."))
 
     Sub ClearSettings()
         Registry.CurrentUser.CreateSubKey("Software\VB and VBA Program Settings").DeleteSubKeyTree("App.DentalTXT", False)
