@@ -1,7 +1,7 @@
 #!/usr/bin/env bash
 # Installs from Debian's packages what the build, the program and its stand-ins need, where missing.
 need=
-for package in mono-complete xvfb mariadb-server odbc-mariadb unixodbc; do
+for package in mono-complete xvfb mariadb-server odbc-mariadb unixodbc openssl; do
   dpkg -s "$package" >/dev/null 2>&1 || need="$need $package"
 done
 if [ -n "$need" ]; then

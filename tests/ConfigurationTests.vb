@@ -55,6 +55,26 @@ Public Class ConfigurationTests
     End Sub
 
     <Fact>
+    Public Sub SavingWithOnePriorityChosenStoresItAndTheDialogOpensAgain()
+        SaveStartSettings()
+        Dim shown As String() = Nothing
+        Using answers As New Answers(Sub(window)
+                                         Dialog(window).Priority1.SelectedItem = "Mobile"
+                                         Dialog(window).Button1.PerformClick()
+                                     End Sub,
+                                     Sub(window)
+                                         shown = {Dialog(window).Priority1.Text, Dialog(window).Priority2.Text}
+                                         window.Close()
+                                     End Sub)
+            Config(Nothing, Nothing)
+            Config(Nothing, Nothing)
+            Assert.Equal({"frmConfig", "frmConfig"}, answers.Shown)
+        End Using
+        Assert.Equal({"Mobile", ""}, shown)
+        Assert.Equal({"M", ""}, {GetSetting("App.DentalTXT", "Settings", "PriOne"), GetSetting("App.DentalTXT", "Settings", "PriTwo")})
+    End Sub
+
+    <Fact>
     Public Sub CancelStoresNothing()
         SaveStartSettings()
         Using answers As New Answers(Sub(window)
@@ -99,11 +119,17 @@ Public Class ConfigurationTests
         Using answers As New Answers(Sub(window)
                                          Dialog(window).chkadminconfig.Checked = True
                                          Dialog(window).resetsavedBtn.PerformClick()
+                                         ' Again, as from the dialog opened once more: App.DentalTXT is gone.
+                                         Dialog(window).resetsavedBtn.PerformClick()
                                      End Sub,
                                      Answers.Dismiss,
                                      Sub(window)
                                          pin = Dialog(window).TxtConnPinNo.Text
                                          countryCode = Dialog(window).txtCountryCode.Text
+                                         ' As for a user who has never saved a setting.
+                                         Registry.CurrentUser.DeleteSubKeyTree("Software\VB and VBA Program Settings")
+                                         Dialog(window).chkadminconfig.Checked = True
+                                         Dialog(window).resetsavedBtn.PerformClick()
                                          window.Close()
                                      End Sub)
             Config(Nothing, Nothing)

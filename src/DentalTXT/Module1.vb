@@ -337,10 +337,12 @@ Module Module1
 
         Try
             ' The INSERT runs through Recordset.Open and returns no rows. When the connection did
-            ' not open, this call fails, and the error is shown only with gbldebug_setting on.
+            ' not open, this call fails; the failure is shown, and its details only with
+            ' gbldebug_setting on.
             rstadded.Open(sqlstr, FormDB, ADODB.CursorTypeEnum.adOpenStatic, ADODB.LockTypeEnum.adLockReadOnly)
 
         Catch ex As Exception
+            MsgBox("Unable to save the result to the database.")
             If (gbldebug_setting) Then
                 MsgBox(ex.ToString())
                 MsgBox(ex.StackTrace)

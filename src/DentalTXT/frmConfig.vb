@@ -45,12 +45,12 @@ Public Class frmConfig
         ' Cleared first so repeated saves do not append to earlier priorities.
         gblpriority.Clear()
 
-        ' If any combo has a selection, all three slots are added. If none has one, gblpriority
-        ' stays empty.
+        ' If any combo has a selection, all three slots are added, "" for a combo with none. If
+        ' none has one, gblpriority stays empty.
         If (Priority1selected <> Nothing) Or (Priority2selected <> Nothing) Or (Priority3selected <> Nothing) Then
-            gblpriority.Add(phonehash.Item(Priority1selected))
-            gblpriority.Add(phonehash.Item(Priority2selected))
-            gblpriority.Add(phonehash.Item(Priority3selected))
+            gblpriority.Add(phonehash.Item(Priority1selected & "") & "")
+            gblpriority.Add(phonehash.Item(Priority2selected & "") & "")
+            gblpriority.Add(phonehash.Item(Priority3selected & "") & "")
         End If
 
         ' The globals are set above so that the save writes the new values.
@@ -245,10 +245,11 @@ Public Class frmConfig
 
     Private Sub resetsavedBtn_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles resetsavedBtn.Click
         Dim regKey As RegistryKey
-        ' OpenSubKey returns Nothing if this key is absent. DeleteSubKeyTree removes App.DentalTXT
-        ' with every section under it, and with True throws if App.DentalTXT is missing.
+        ' OpenSubKey returns Nothing if this key is absent, when nothing has been saved yet.
+        ' DeleteSubKeyTree removes App.DentalTXT with every section under it, if it is there.
         regKey = Registry.CurrentUser.OpenSubKey("Software\VB and VBA Program Settings", True)
-        regKey.DeleteSubKeyTree("App.DentalTXT", True)
+        If regKey Is Nothing Then Exit Sub
+        regKey.DeleteSubKeyTree("App.DentalTXT", False)
         regKey.Close()
     End Sub
 End Class

@@ -29,7 +29,7 @@ Namespace DentalTXT.com.selranix.sms
         
         Public Sub New()
             MyBase.New
-            Me.Url = "http://soap.selranix.com/server.php"
+            Me.Url = "https://soap.selranix.com/server.php"
             If (Me.IsLocalFileSystemWebService(Me.Url) = true) Then
                 Me.UseDefaultCredentials = true
                 Me.useDefaultCredentialsSetExplicitly = false
