@@ -138,12 +138,9 @@ Module Module1
 
         ' Saved only when there are exactly three entries, matching PriOne to PriThree.
         If gblpriority.Count = 3 Then
-            Dim priorityOne As String = CStr(gblpriority(0))
-            Dim priorityTwo As String = CStr(gblpriority(1))
-            Dim priorityThree As String = CStr(gblpriority(2))
-            SaveSetting("App.DentalTXT", "Settings", "PriOne", priorityOne)
-            SaveSetting("App.DentalTXT", "Settings", "PriTwo", priorityTwo)
-            SaveSetting("App.DentalTXT", "Settings", "PriThree", priorityThree)
+            SaveSetting("App.DentalTXT", "Settings", "PriOne", CStr(gblpriority(0)))
+            SaveSetting("App.DentalTXT", "Settings", "PriTwo", CStr(gblpriority(1)))
+            SaveSetting("App.DentalTXT", "Settings", "PriThree", CStr(gblpriority(2)))
         End If
         ' This writes to section "Databases", not the "Database" section read in load_config.
         SaveSetting("App.DentalTXT", "Databases", "Main", "")
@@ -174,13 +171,13 @@ Module Module1
                 ' A null, "[null]" or one-character number yields the country code plus "0", e.g.
                 ' "440" with the default 44.
                 If IsDBNull(ary(i)) Then
-                    Return CType(gblCountryCode & "0", String)
+                    Return gblCountryCode & "0"
                 ElseIf ary(i).Equals("[null]") Then
-                    Return CType(gblCountryCode & "0", String)
+                    Return gblCountryCode & "0"
                 End If
                 phno = CStr(ary(i))
                 If Len(phno) < 2 Then
-                    Return CType(gblCountryCode & "0", String) ' dummy response to prevent crash
+                    Return gblCountryCode & "0" ' dummy response to prevent crash
                 Else
                     Return dlgManualSend.convert_phone_manual(phno)
                 End If
@@ -197,7 +194,7 @@ Module Module1
         phno = phno.Replace("_", "")
 
         If Len(phno) < 2 Then
-            Return CType("440", String) ' dummy response to prevent crash
+            Return "440" ' dummy response to prevent crash
         End If
 
         Dim tempStr As String = Left(phno, 1)
@@ -205,12 +202,12 @@ Module Module1
         ' "01234567890" gives "441234567890".
         If tempStr = "0" Then
             tempStr = Right(phno, Len(phno) - 1)
-            tempStr = CType("44" & tempStr, String)
+            tempStr = "44" & tempStr
             Return tempStr
         ElseIf Len(phno) <= 8 Then
-            Return CType("44" & gblAreaCode & phno, String)
+            Return "44" & gblAreaCode & phno
         Else
-            Return CStr(phno)
+            Return phno
         End If
     End Function
 
@@ -253,21 +250,19 @@ Module Module1
     End Function
 
     Sub store_result(ByVal rc As Integer, ByVal ary As Array, ByVal field_names As Array, ByVal TXTConnTo As String, ByVal TXTConnMessage As String) ' stores results in database
-        Dim customds As New DataSet
-
         'converts date from dd/mm/yyyy or dd-mm-yyyy 00:00:00 to dd Month yyyy 00:00:00
         Dim tempDate As String
         ' adate(0) picks the appointment-date element of the row, and pno(0) below picks the
         ' patient id.
         tempDate = CType(ary(adate(0)), String)
-        Dim reponse As String
+        Dim monthPart As String
         ' Takes the four characters after a two-digit day, e.g. "05/03/2024" gives "/03/" and
-        ' "05-03-2024" (style 105, as the given query writes it) gives "-03-", both the month
+        ' "05-03-2024" (style 105, as the default query2 writes it) gives "-03-", both the month
         ' " Mar ". A single-digit day or another separator matches no case and leaves " ERR ".
-        reponse = tempDate.Substring(2, 4)
+        monthPart = tempDate.Substring(2, 4)
         Dim month As String
         month = " ERR "
-        Select Case reponse.Replace("-", "/")
+        Select Case monthPart.Replace("-", "/")
             Case "/01/"
                 month = " Jan "
             Case "/02/"
@@ -296,7 +291,7 @@ Module Module1
         tempDate = tempDate + " 00:00:00"
         Dim dtdate As String
         ' With the example above this gives "05 Mar 2024 00:00:00".
-        dtdate = tempDate.Replace(reponse, month)
+        dtdate = tempDate.Replace(monthPart, month)
 
         Dim sqlstr As String
 
