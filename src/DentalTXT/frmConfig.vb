@@ -22,7 +22,7 @@ Public Class frmConfig
         gblTXTConnaccountId = TXTConnAccountID.Text
         gblTXTPhoneNumber = txtPhoneNumber.Text
         gblTXTPracticeName = txtPracticeName.Text
-        gblTXTConnDaysAhead = CInt(TXTConnDaysAhead.Value.ToString)
+        gblTXTConnDaysAhead = CInt(TXTConnDaysAhead.Value)
         Dim Priority1selected As String
         Dim Priority2selected As String
         Dim Priority3selected As String
@@ -132,7 +132,6 @@ Public Class frmConfig
     ''' <remarks></remarks>
     Private Sub populatedropdowns()
 
-        Dim myData As New DataSet
         Dim dbCon As ADODB.Connection
         Dim rst As ADODB.Recordset
         Dim strsql As String
@@ -167,23 +166,22 @@ Public Class frmConfig
 
             Dim varrecordset As Object = rst.GetRows()
 
-            Dim rows As Integer = varrecordset.getLength(0)
-            Dim fields As Integer = varrecordset.getLength(1)
+            Dim rows As Integer = varrecordset.GetLength(1)
 
             Dim I As Integer
-            Dim phonenumber As New ArrayList()
-            Dim phonedisplay As New ArrayList()
-            Dim phoneid As New ArrayList()
+            Dim priority1Names As New ArrayList()
+            Dim priority2Names As New ArrayList()
+            Dim priority3Names As New ArrayList()
 
 
 
             ' GetRows puts records on the second dimension, so this runs once per PhoneType
             ' record. The second field is the display name and the third is the id.
-            For I = 0 To fields - 1
+            For I = 0 To rows - 1
 
-                phonenumber.Add(varrecordset(1, I))
-                phonedisplay.Add(varrecordset(1, I))
-                phoneid.Add(varrecordset(1, I))
+                priority1Names.Add(varrecordset(1, I))
+                priority2Names.Add(varrecordset(1, I))
+                priority3Names.Add(varrecordset(1, I))
 
                 ' Hashtable.Add throws on a duplicate key, so repeated names or ids in PhoneType
                 ' stop the load here.
@@ -193,9 +191,9 @@ Public Class frmConfig
 
             ' Each combo gets its own list because combos sharing one DataSource would share a
             ' selection, so all three would always show the same phone type.
-            Priority1.DataSource = phonenumber
-            Priority2.DataSource = phonedisplay
-            Priority3.DataSource = phoneid
+            Priority1.DataSource = priority1Names
+            Priority2.DataSource = priority2Names
+            Priority3.DataSource = priority3Names
 
 
             rst.Close()
